@@ -83,7 +83,7 @@ Partial Public Class Form1
         Me.Close()
     End Sub
 
-    Private Sub useDocSettingCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub useDocSettingCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles useDocSettingCheckBox.CheckedChanged
         Dim isDocSetting As Boolean = useDocSettingCheckBox.Checked
         monoPrintCheckBox.Enabled = Not isDocSetting
         paperComboBox.Enabled = Not isDocSetting

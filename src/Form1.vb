@@ -12,12 +12,12 @@ Partial Public Class Form1
     ''' Minus one means no paper is chosen. The value is a RawKind rather than a list index, so it
     ''' survives a printer change and can be matched against the new printer's paper list.
     ''' </summary>
-    Private selectedPaperRowKind As Integer = -1
+    Private selectedPaperRawKind As Integer = -1
     ''' <summary>
     ''' This list runs parallel to paperComboBox.Items: index N here is the RawKind of the item at
     ''' index N.
     ''' </summary>
-    Private paperRowKinds As New List(Of Integer)
+    Private paperRawKinds As New List(Of Integer)
 
     Public Sub New(ByVal app As RootProCADApplication)
         Me.app = app
@@ -96,7 +96,7 @@ Partial Public Class Form1
 
     Private Sub printerComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles printerComboBox.SelectedIndexChanged
         paperComboBox.Items.Clear()
-        paperRowKinds.Clear()
+        paperRawKinds.Clear()
 
         Dim printerName As String = CType(printerComboBox.SelectedItem, String)
         Dim pd As New PrintDocument()
@@ -104,15 +104,15 @@ Partial Public Class Form1
         Dim papers As Printing.PrinterSettings.PaperSizeCollection = pd.PrinterSettings.PaperSizes
         For Each ps As PaperSize In papers
             Dim addedIndex As Integer = paperComboBox.Items.Add(ps.PaperName)
-            paperRowKinds.Add(ps.RawKind)
+            paperRawKinds.Add(ps.RawKind)
         Next
 
         Dim isContinue As Boolean = False
         ' This keeps the previously chosen paper when the new printer offers the same RawKind.
         ' Otherwise it falls back to the printer's default paper, and if neither is found nothing
         ' is selected.
-        For I As Integer = 0 To paperRowKinds.Count - 1
-            If paperRowKinds(I) = selectedPaperRowKind Then
+        For I As Integer = 0 To paperRawKinds.Count - 1
+            If paperRawKinds(I) = selectedPaperRawKind Then
                 paperComboBox.SelectedIndex = I
                 isContinue = True
                 Exit For
@@ -120,9 +120,9 @@ Partial Public Class Form1
         Next
 
         If Not isContinue Then
-            Dim defaultRowKind As Integer = pd.DefaultPageSettings.PaperSize.RawKind
-            For I As Integer = 0 To paperRowKinds.Count - 1
-                If paperRowKinds(I) = defaultRowKind Then
+            Dim defaultRawKind As Integer = pd.DefaultPageSettings.PaperSize.RawKind
+            For I As Integer = 0 To paperRawKinds.Count - 1
+                If paperRawKinds(I) = defaultRawKind Then
                     paperComboBox.SelectedIndex = I
                     Exit For
                 End If
@@ -134,9 +134,9 @@ Partial Public Class Form1
     Private Sub paperComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles paperComboBox.SelectedIndexChanged
         Dim selectedIndex As Integer = paperComboBox.SelectedIndex
         If selectedIndex >= 0 Then
-            selectedPaperRowKind = paperRowKinds(selectedIndex)
+            selectedPaperRawKind = paperRawKinds(selectedIndex)
         Else
-            selectedPaperRowKind = -1
+            selectedPaperRawKind = -1
         End If
     End Sub
 
@@ -176,7 +176,7 @@ Partial Public Class Form1
             End If
         End If
         ' A paper is only required when the drawings' own settings are overridden.
-        If Not isUseDocSetting AndAlso selectedPaperRowKind < 0 Then
+        If Not isUseDocSetting AndAlso selectedPaperRawKind < 0 Then
             MessageBox.Show("用紙が選択されていません。")
             Exit Sub
         End If
@@ -218,7 +218,7 @@ Partial Public Class Form1
             If Not isUseDocSetting Then
                 ' For a document that was already open, these overrides are written into that open
                 ' document and remain after printing.
-                document.PrintSettings.PaperSizeKind = selectedPaperRowKind
+                document.PrintSettings.PaperSizeKind = selectedPaperRawKind
                 document.PrintSettings.PrintBlackAndWhite = isMono
                 document.PrintSettings.Landscape = isLandscape
                 ' IIf returns Object, so Option Strict On requires the CType back to

@@ -103,7 +103,7 @@ Partial Public Class Form1
         pd.PrinterSettings.PrinterName = printerName
         Dim papers As Printing.PrinterSettings.PaperSizeCollection = pd.PrinterSettings.PaperSizes
         For Each ps As PaperSize In papers
-            Dim addedIndex As Integer = paperComboBox.Items.Add(ps.PaperName)
+            paperComboBox.Items.Add(ps.PaperName)
             paperRawKinds.Add(ps.RawKind)
         Next
 
